@@ -33,8 +33,11 @@ Public Class Form1
         ' A drop below the last item appends it at the end.
         Dim dropIndex As Integer = ListBox1.IndexFromPoint(ListBox1.PointToClient(New Point(e.X, e.Y)))
         If dropIndex < 0 Then dropIndex = ListBox1.Items.Count
+        ' An insert at or above the dragged entry moves it down one place.
+        Dim dragIndex As Integer = ListBox1.SelectedIndex
+        If dropIndex <= dragIndex Then dragIndex += 1
         ListBox1.Items.Insert(dropIndex, e.Data.GetData(DataFormats.Text))
-        ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+        ListBox1.Items.RemoveAt(dragIndex)
     End Sub
 
     Private Sub ListBox1_DragOver(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragOver
@@ -494,6 +497,9 @@ Public Class Form1
         Else
             my_server = "https://devex.example/pes/dlc.txt"
         End If
+        ' dlc.server1 / dlc.server2 in app.ini, when set, replace the checked server's address.
+        Dim setServer As String = ReadINI("devex", If(CtxMnuServer1.Checked, "dlc.server1", "dlc.server2"), AppCfg)
+        If setServer <> "" Then my_server = setServer
         If My.Computer.Network.IsAvailable Then
             Try
                 ' The text is handled in WC_DownloadStringCompleted; the awaited result is not
