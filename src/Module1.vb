@@ -10,21 +10,36 @@ Module Module1
     End Function
 
     ''' <summary>
+    ''' Returns the line of the key in the first section of that name, or -1. sectionEnd is the line
+    ''' after the section's last non-empty line, or -1 when the section is missing.
+    ''' </summary>
+    Private Function FindKey(lines As IList(Of String), section As String, key As String, ByRef sectionEnd As Integer) As Integer
+        sectionEnd = -1
+        Dim inSection = False
+        For i = 0 To lines.Count - 1
+            Dim t = lines(i).Trim()
+            If t.StartsWith("[") AndAlso t.EndsWith("]") Then
+                If inSection Then Exit For
+                inSection = IsNamed(t.Substring(1, t.Length - 2), section)
+                If inSection Then sectionEnd = i + 1
+            ElseIf inSection AndAlso t.Contains("=") AndAlso IsNamed(t.Remove(t.IndexOf("=")), key) Then
+                Return i
+            ElseIf inSection AndAlso t <> "" Then
+                sectionEnd = i + 1
+            End If
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>
     ''' Returns the key's value in its section, spaces around it trimmed, or "" when the file, the
     ''' section or the key is missing.
     ''' </summary>
     Public Function ReadINI(section As String, key As String, iniPath As String) As String
         If Not File.Exists(iniPath) Then Return ""
-        Dim inSection = False
-        For Each line In File.ReadAllLines(iniPath)
-            Dim t = line.Trim()
-            If t.StartsWith("[") AndAlso t.EndsWith("]") Then
-                inSection = IsNamed(t.Substring(1, t.Length - 2), section)
-            ElseIf inSection AndAlso t.Contains("=") AndAlso IsNamed(t.Remove(t.IndexOf("=")), key) Then
-                Return t.Substring(t.IndexOf("=") + 1).Trim()
-            End If
-        Next
-        Return ""
+        Dim lines = File.ReadAllLines(iniPath), sectionEnd As Integer
+        Dim i = FindKey(lines, section, key, sectionEnd)
+        Return If(i < 0, "", lines(i).Substring(lines(i).IndexOf("=") + 1).Trim())
     End Function
 
     ''' <summary>
@@ -34,24 +49,16 @@ Module Module1
     Public Sub WriteINI(section As String, key As String, value As String, iniPath As String)
         Dim lines As New List(Of String)
         If File.Exists(iniPath) Then lines.AddRange(File.ReadAllLines(iniPath))
-        Dim start = -1, insertAt = lines.Count
-        For i = 0 To lines.Count - 1
-            Dim t = lines(i).Trim()
-            If t.StartsWith("[") AndAlso t.EndsWith("]") Then
-                If start >= 0 Then Exit For
-                If IsNamed(t.Substring(1, t.Length - 2), section) Then start = i
-            ElseIf start >= 0 AndAlso t.Contains("=") AndAlso IsNamed(t.Remove(t.IndexOf("=")), key) Then
-                lines(i) = key & "=" & value
-                File.WriteAllLines(iniPath, lines)
-                Exit Sub
+        Dim sectionEnd As Integer, i = FindKey(lines, section, key, sectionEnd)
+        If i >= 0 Then
+            lines(i) = key & "=" & value
+        Else
+            If sectionEnd < 0 Then
+                lines.Add("[" & section & "]")
+                sectionEnd = lines.Count
             End If
-            If start >= 0 AndAlso t <> "" Then insertAt = i + 1
-        Next
-        If start < 0 Then
-            lines.Add("[" & section & "]")
-            insertAt = lines.Count
+            lines.Insert(sectionEnd, key & "=" & value)
         End If
-        lines.Insert(insertAt, key & "=" & value)
         File.WriteAllLines(iniPath, lines)
     End Sub
 
