@@ -15,7 +15,7 @@ Public Class Form1
         e.DrawBackground()
         If ((e.State And DrawItemState.Selected) = DrawItemState.Selected) Then e.Graphics.FillRectangle(Brushes.Aqua, e.Bounds)
         Using brush As SolidBrush = New SolidBrush(Color.Blue)
-            e.Graphics.DrawString(CheckedListBox1.GetItemText(CheckedListBox1.Items(e.Index)), e.Font, brush, e.Bounds)
+            If e.Index >= 0 Then e.Graphics.DrawString(CheckedListBox1.GetItemText(CheckedListBox1.Items(e.Index)), e.Font, brush, e.Bounds)
         End Using
         e.DrawFocusRectangle()
     End Sub
@@ -23,7 +23,7 @@ Public Class Form1
         e.DrawBackground()
         If ((e.State And DrawItemState.Selected) = DrawItemState.Selected) Then e.Graphics.FillRectangle(Brushes.Aqua, e.Bounds)
         Using brush As SolidBrush = New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString(ListBox1.GetItemText(ListBox1.Items(e.Index)), e.Font, brush, e.Bounds)
+            If e.Index >= 0 Then e.Graphics.DrawString(ListBox1.GetItemText(ListBox1.Items(e.Index)), e.Font, brush, e.Bounds)
         End Using
         e.DrawFocusRectangle()
     End Sub
@@ -142,6 +142,7 @@ Public Class Form1
         On Error Resume Next
         CmbDLC.Items.Clear()
         Dim a As String() = File.ReadAllLines(MyPath & "\data\DLC21.db") : Dim _idx = 0
+        ReDim ArrDLC(a.Length - 1, 15)
         For i = 0 To a.Length - 1
             If (a(i).StartsWith(";") Or Mid(a(i), 1, 1) = "#" Or a(i) = "") Then Continue For
 
@@ -152,8 +153,8 @@ Public Class Form1
         Next
     End Sub
     ''' <summary>
-    ''' ArrDLC holds at most 16 rows of 16 bytes. An index past that raises an error, which
-    ''' MuatDLC's On Error Resume Next skips.
+    ''' MuatDLC sizes ArrDLC to one row per line of the list file; a row holds 16 bytes. A byte past
+    ''' that raises an error, which MuatDLC's On Error Resume Next skips.
     ''' </summary>
     Private Sub StrToBytes(_row As Integer, ByVal str As String)
         Dim s As String() = Split(str, ";")
@@ -167,7 +168,7 @@ Public Class Form1
     End Sub
 
     Private Sub CheckedListBox1_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles CheckedListBox1.ItemCheck
-        Dim _Item As String = CheckedListBox1.SelectedItem
+        Dim _Item As String = CheckedListBox1.Items(e.Index)
         ' Checks made by code run with loadstatus False and must not change ListBox1.
         If Not loadstatus Then Exit Sub
         If e.NewValue = CheckState.Checked Then
@@ -280,7 +281,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Validates, backs up, then rewrites the list. Each selected mod becomes one 48-byte record: a
-    ''' 16-byte header taken from an ArrDLC row, then the name in ASCII, zero-padded to 32 bytes.
+    ''' 16-byte header taken from an ArrDLC row, then the name in ASCII, cut or zero-padded to 32 bytes.
     ''' After the last record come 16 zero bytes, so three mods give 3 * 48 + 16 = 160 bytes.
     ''' </summary>
     Private Sub BtnApply_Click(sender As Object, e As EventArgs) Handles BtnApply.Click
@@ -294,46 +295,48 @@ Public Class Form1
         ' original. Any earlier .bak is overwritten.
         File.Copy(TxtDpPath.Text, TxtDpPath.Text & ".bak", True)
         Dim plc As Byte = 0, fs As New FileStream(TxtDpPath.Text, FileMode.Create), bw As New BinaryWriter(fs), _num = ListBox1.Items.Count
-        '<<=== Looping  Write ===>>
-        For i As Integer = 0 To ListBox1.Items.Count - 1
+        Try
+            '<<=== Looping  Write ===>>
+            For i As Integer = 0 To ListBox1.Items.Count - 1
 
-            'Get DLC version and Cpk file list count
-            Dim file As String = ListBox1.Items(i).ToString
-            If file.Contains("dt80_") And Not CmbDLC.SelectedIndex = 0 Then
-                ' Takes the number inside a name such as "dt80_300E_x64.cpk": "300E_x64.cpk" minus
-                ' "00E_x64.cpk" leaves "3", so the value is 3. Val gives 0 when no digits lead.
-                Dim a As Integer = CInt(Val(file.Replace("dt80_", "").Replace("00E_x64.cpk", "")))
-                ' A mod's own number is used only up to the selected version. A higher number
-                ' falls back to the selected row.
-                If a > CmbDLC.SelectedIndex Then
-                    GetDlcPattern(CmbDLC.SelectedIndex)
+                'Get DLC version and Cpk file list count
+                Dim file As String = ListBox1.Items(i).ToString
+                If file.Contains("dt80_") And Not CmbDLC.SelectedIndex = 0 Then
+                    ' Takes the number inside a name such as "dt80_300E_x64.cpk": "300E_x64.cpk" minus
+                    ' "00E_x64.cpk" leaves "3", so the value is 3. Val gives 0 when no digits lead.
+                    Dim a As Integer = CInt(Val(file.Replace("dt80_", "").Replace("00E_x64.cpk", "")))
+                    ' A mod's own number is used only up to the selected version. A higher number
+                    ' falls back to the selected row.
+                    If a > CmbDLC.SelectedIndex Then
+                        GetDlcPattern(CmbDLC.SelectedIndex)
+                    Else
+                        GetDlcPattern(a)
+                    End If
                 Else
-                    GetDlcPattern(a)
+                    GetDlcPattern(CmbDLC.SelectedIndex)
                 End If
-            Else
-                GetDlcPattern(CmbDLC.SelectedIndex)
-            End If
-            ' Byte 4 of each header holds the count of records from this one to the end. With
-            ' three mods it is 3, 2, 1. CByte throws when more than 255 mods are selected.
-            DlcPattern(4) = CByte(_num) 'dlc cpk file count
-            bw.Write(DlcPattern)
+                ' Byte 4 of each header holds the count of records from this one to the end. With
+                ' three mods it is 3, 2, 1. CByte throws when more than 255 mods are selected.
+                DlcPattern(4) = CByte(_num) 'dlc cpk file count
+                bw.Write(DlcPattern)
 
-            'Write cpkfile
-            bw.Write(System.Text.Encoding.ASCII.GetBytes(ListBox1.Items(i)))
+                'Write cpkfile
+                bw.Write(System.Text.Encoding.ASCII.GetBytes(Mid(ListBox1.Items(i), 1, 32)))
 
-            'Write filler character (00)
-            For n As Integer = 1 To 32 - ListBox1.Items(i).ToString.Length
-                bw.Write(plc)
+                'Write filler character (00)
+                For n As Integer = 1 To 32 - ListBox1.Items(i).ToString.Length
+                    bw.Write(plc)
+                Next
+                _num -= 1
             Next
-            _num -= 1
-        Next
 
-        For m = 1 To 16
-            bw.Write(plc) 'filler characters byte 0F00
-        Next
-
-        fs.Close()
-        bw.Close()
+            For m = 1 To 16
+                bw.Write(plc) 'filler characters byte 0F00
+            Next
+        Finally
+            fs.Close()
+            bw.Close()
+        End Try
         ShowNotif("Mods successfully applied", FrmAlert.AlertType.success)
     End Sub
     Private Sub GetDlcPattern(ByVal idx As Integer)
@@ -402,7 +405,7 @@ Public Class Form1
             If Me.Opacity = 1 Then Timer2.Stop()
         Else
             Me.Opacity -= 0.1
-            If Me.Opacity = 0.5 Then ShowInTaskbar = False
+            If Math.Round(Me.Opacity, 1) = 0.5 Then ShowInTaskbar = False
             If Me.Opacity = 0 Then End
         End If
     End Sub

@@ -63,12 +63,12 @@ Public Class Form1Tests
         target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Sub
 
-    ''' <summary>Writes DpFileList.bin with all three mods for DLC row 2 through Apply Mods.</summary>
-    Private Sub ApplyAll(f As Form1)
+    ''' <summary>Writes DpFileList.bin with all three mods for DLC row 2, or the given row, through Apply Mods.</summary>
+    Private Sub ApplyAll(f As Form1, Optional row As Integer = 2)
         If Not File.Exists(Bin) Then File.WriteAllText(Bin, "old")
         f.TxtDpPath.Text = Bin
         f.ChkAll.Checked = True
-        f.CmbDLC.SelectedIndex = 2
+        f.CmbDLC.SelectedIndex = row
         f.BtnApply.PerformClick()
     End Sub
 
@@ -187,6 +187,11 @@ Public Class Form1Tests
         f.BtnApply.PerformClick()
         Assert.Equal(bytes, File.ReadAllBytes(Bin))
         Assert.Contains("Please select DLC version", Alerts())
+
+        ' A list of 17 versions: the last row's header is written too.
+        File.AppendAllLines(Db, Enumerable.Range(5, 12).Select(Function(r) $"{r};DLC;{r:X2};00;00;00;00;00;00;00;{r:X2};00;00;00;00;00;00;00"))
+        ApplyAll(Open(), 16)
+        Assert.Equal(16, File.ReadAllBytes(Bin)(2 * 48))
     End Sub
 
     <Fact>
