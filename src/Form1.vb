@@ -442,7 +442,7 @@ Public Class Form1
     End Sub
 
     Public WithEvents WC As WebClient
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles ChkUpdate.CheckedChanged
+    Private Sub ChkUpdate_CheckedChanged(sender As Object, e As EventArgs) Handles ChkUpdate.CheckedChanged
         WriteINI("devex", "dlc.update", " " & CInt(ChkUpdate.CheckState), AppCfg)
     End Sub
 
@@ -494,7 +494,7 @@ Public Class Form1
     Private Async Sub CheckUpdate()
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
         WC = New WebClient
-        Dim my_server As String = "https://pastebin.com/raw/jD6bqTSx"
+        Dim my_server As String
         If CtxMnuServer1.Checked Then
             my_server = "https://pastebin.com/raw/jD6bqTSx"
         Else
